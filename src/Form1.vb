@@ -10,7 +10,10 @@ Public Class Form1
         Button1.ForeColor = Color.ForestGreen
 
         wndwtest()
-        stprrmissions()
+        Try
+            stprrmissions()
+        Catch ex As PlatformNotSupportedException ' no Windows ACLs (Mono): nothing to grant
+        End Try
 
 
         urlTextBox.Left = (Me.Width / 2) - (urlTextBox.Width / 2)

@@ -1,0 +1,30 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class zhelp
+    Inherits System.Windows.Forms.Form
+
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.helpTextBox = New System.Windows.Forms.TextBox()
+        '
+        'helpTextBox
+        '
+        Me.helpTextBox.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.helpTextBox.Multiline = True
+        Me.helpTextBox.Name = "helpTextBox"
+        Me.helpTextBox.ReadOnly = True
+        Me.helpTextBox.Text = "Download: press Download (or Download > Download), pick the folder to save in, and the video whose address stands in the box is saved there under its title." & vbCrLf & vbCrLf & _
+            "Trial: until the program is paid for, the box holds the sample video's address and cannot be changed: one download only." & vbCrLf & vbCrLf & _
+            "Help > Order opens the product page, where the program is bought." & vbCrLf & vbCrLf & _
+            "Help > Unlock takes the account name of your purchase; it is looked up 5 seconds after the next start, and once it is found any address can be put in the box." & vbCrLf & vbCrLf & _
+            "Download > Exit, or closing the window, ends the program."
+        '
+        'zhelp
+        '
+        Me.ClientSize = New System.Drawing.Size(420, 260)
+        Me.Controls.Add(Me.helpTextBox)
+        Me.Name = "zhelp"
+        Me.Text = "Help"
+    End Sub
+    Friend WithEvents helpTextBox As System.Windows.Forms.TextBox
+
+End Class
