@@ -4,15 +4,13 @@ Partial Class zhelp
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.helpTextBox = New System.Windows.Forms.TextBox()
+        Me.helpLabel = New System.Windows.Forms.Label()
         '
-        'helpTextBox
+        'helpLabel
         '
-        Me.helpTextBox.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.helpTextBox.Multiline = True
-        Me.helpTextBox.Name = "helpTextBox"
-        Me.helpTextBox.ReadOnly = True
-        Me.helpTextBox.Text = "Download: press Download (or Download > Download), pick the folder to save in, and the video whose address stands in the box is saved there under its title." & vbCrLf & vbCrLf & _
+        Me.helpLabel.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.helpLabel.Name = "helpLabel"
+        Me.helpLabel.Text = "Download: press Download (or Download > Download), pick the folder to save in, and the video whose address stands in the box is saved there under its title." & vbCrLf & vbCrLf & _
             "Trial: until the program is paid for, the box holds the sample video's address and cannot be changed: one download only." & vbCrLf & vbCrLf & _
             "Help > Order opens the product page, where the program is bought." & vbCrLf & vbCrLf & _
             "Help > Unlock takes the account name of your purchase; it is looked up 5 seconds after the next start, and once it is found any address can be put in the box." & vbCrLf & vbCrLf & _
@@ -21,10 +19,10 @@ Partial Class zhelp
         'zhelp
         '
         Me.ClientSize = New System.Drawing.Size(420, 260)
-        Me.Controls.Add(Me.helpTextBox)
+        Me.Controls.Add(Me.helpLabel)
         Me.Name = "zhelp"
         Me.Text = "Help"
     End Sub
-    Friend WithEvents helpTextBox As System.Windows.Forms.TextBox
+    Friend WithEvents helpLabel As System.Windows.Forms.Label
 
 End Class

@@ -1,5 +1,3 @@
-Imports PelleTra
-
 Public Class JobTests
     Implements IDisposable
     Private ReadOnly form As New Form1
@@ -132,11 +130,16 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Sub HelpMenuOpensItsWindows()
+    Sub HelpOpensZhelp()
         form.Show()
         form.HlpToolStripMenuItem1.PerformClick()
-        form.abowtMenuItem1.PerformClick()
         Assert.Equal(1, Application.OpenForms.OfType(Of zhelp).Count)
+    End Sub
+
+    <Fact>
+    Sub AboutOpensAboutBox1()
+        form.Show()
+        form.abowtMenuItem1.PerformClick()
         Assert.Equal(1, Application.OpenForms.OfType(Of AboutBox1).Count)
     End Sub
 

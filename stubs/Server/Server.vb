@@ -1,13 +1,10 @@
-' Stand-in web server, on 127.0.0.1, for two servers that these machines can't reach:
+' Stand-in web server for two servers that these machines can't reach; its clients call it on 127.0.0.1
+' (Mono's HttpListener needs the prefix "*", on every address, to take the vendor's host through a proxy):
 ' - the video site: for each video <folder>/<id>/<title>.<ext> it serves /watch?v=<id>, the page that
 '   stubs/VideoLibrary reads, and /stream?v=<id>, the video's bytes; a file named "ciphered" beside
 '   the video marks its stream as ciphered. Anything else gets 404.
 ' - the vendor's licence server, reached through http_proxy: it refuses every lookup (404).
 ' Usage: mono Server.exe <port> <folder>
-Imports System.IO
-Imports System.Linq
-Imports System.Net
-Imports System.Text
 
 Public Module Server
     Sub Main(args As String())
@@ -22,9 +19,9 @@ Public Module Server
         Do
             Dim context As HttpListenerContext = listener.GetContext()
             Dim id As String = context.Request.QueryString("v")
-            Dim videoFolder As String = Path.Combine(folder, If(id, "?"))
+            Dim videoFolder As String = Path.Combine(folder, If(id, ""))
             Dim video As String = Nothing
-            If context.Request.Url.Host = "127.0.0.1" AndAlso Directory.Exists(videoFolder) Then
+            If id IsNot Nothing AndAlso context.Request.Url.Host = "127.0.0.1" AndAlso Directory.Exists(videoFolder) Then
                 video = Directory.GetFiles(videoFolder).FirstOrDefault(Function(f) Path.GetFileName(f) <> "ciphered")
             End If
             Dim body As Byte() = {}

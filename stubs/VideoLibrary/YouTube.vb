@@ -1,9 +1,6 @@
 ' Replacement for the VideoLibrary (libvideo) package, which no registry here serves: only the members
 ' that Form1 calls. GetVideo asks <YOUTUBE_ADDRESS>/watch?v=<id> (unset: the video site) for the
 ' video's page, in form encoding: title=<title>&ext=<extension>&url=<stream address>&ciphered=<True|False>.
-Imports System.Collections.Specialized
-Imports System.Net
-Imports System.Web
 
 Public Class YouTube
     Public Shared ReadOnly [Default] As New YouTube
