@@ -76,6 +76,8 @@ Public Class Form1
             Button1.Enabled = True
             MsgBox("Download of " + video.FullName + " completed!", MsgBoxStyle.Exclamation)
 
+        Else
+            Button1.Enabled = True
         End If
     End Sub
 

@@ -73,6 +73,14 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Sub CancelledFolderLeavesTheButtonUsable()
+        form.Show()
+        Answer(DialogResult.Cancel)
+        form.Button1.PerformClick()
+        Assert.True(form.Button1.Enabled)
+    End Sub
+
+    <Fact>
     Sub BlockedVideoWritesNothingAndTheButtonIsUsableAgain()
         form.Show()
         form.urlTextBox.Text = "https://www.youtube.com/watch?v=locked"
