@@ -12,7 +12,7 @@ Public Class Form1
         wndwtest()
         Try
             stprrmissions()
-        Catch ex As PlatformNotSupportedException ' no Windows ACLs (Mono): nothing to grant
+        Catch ex As Exception ' no administrator rights, installed elsewhere, or no Windows ACLs (Mono): the form loads all the same
         End Try
 
 
