@@ -58,6 +58,7 @@ Public Class Form1
 
         If FolderBrowserDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             msgTextBox.Visible = True
+            On Error GoTo DownloadFailed
             Dim video As YouTubeVideo = YouTube.Default.GetVideo(urlTextBox.Text.ToString)
             If video.IsEncrypted Then
                 MsgBox("YouTube has blocked downloading this video. Please try another video.")
@@ -79,6 +80,11 @@ Public Class Form1
         Else
             Button1.Enabled = True
         End If
+        Exit Sub
+DownloadFailed:
+        msgTextBox.Visible = False
+        Button1.Enabled = True
+        MsgBox("Download failed: " + Err.Description, MsgBoxStyle.Exclamation)
     End Sub
 
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick

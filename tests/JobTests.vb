@@ -66,10 +66,14 @@ Public Class JobTests
     Sub DownloadSavesTheSampleVideoIntoTheFolderPicked()
         form.Show()
         form.FolderBrowserDialog1.SelectedPath = root
-        Dim texts = Answer(DialogResult.OK, DialogResult.OK)
+        Dim texts = Answer(DialogResult.OK, DialogResult.OK, DialogResult.OK, DialogResult.OK)
         form.Button1.PerformClick()
         Assert.Equal({1, 2, 3}, File.ReadAllBytes(root + "/Sample video.mp4"))
         Assert.Equal({"Download of Sample video.mp4 completed!"}, texts)
+        form.urlTextBox.Text = "https://www.youtube.com/watch?v=unknown"
+        form.Button1.PerformClick()
+        Assert.StartsWith("Download failed: ", texts(1))
+        Assert.True(form.Button1.Enabled AndAlso Not form.msgTextBox.Visible)
     End Sub
 
     <Fact>
