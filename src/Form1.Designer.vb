@@ -29,11 +29,11 @@ Partial Class Form1
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.DownloadToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.DownloadToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.xitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ExitToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.HelpToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.abowtMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.HlpToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.OrdrToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.AboutToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.HelpToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.OrderToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.UnlockToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.FolderBrowserDialog1 = New System.Windows.Forms.FolderBrowserDialog()
         Me.msgTextBox = New System.Windows.Forms.TextBox()
@@ -77,7 +77,7 @@ Partial Class Form1
         '
         'DownloadToolStripMenuItem
         '
-        Me.DownloadToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DownloadToolStripMenuItem1, Me.xitToolStripMenuItem})
+        Me.DownloadToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DownloadToolStripMenuItem1, Me.ExitToolStripMenuItem})
         Me.DownloadToolStripMenuItem.Name = "DownloadToolStripMenuItem"
         Me.DownloadToolStripMenuItem.Size = New System.Drawing.Size(73, 20)
         Me.DownloadToolStripMenuItem.Text = "Download"
@@ -88,36 +88,36 @@ Partial Class Form1
         Me.DownloadToolStripMenuItem1.Size = New System.Drawing.Size(128, 22)
         Me.DownloadToolStripMenuItem1.Text = "Download"
         '
-        'xitToolStripMenuItem
+        'ExitToolStripMenuItem
         '
-        Me.xitToolStripMenuItem.Name = "xitToolStripMenuItem"
-        Me.xitToolStripMenuItem.Size = New System.Drawing.Size(128, 22)
-        Me.xitToolStripMenuItem.Text = "Exit"
+        Me.ExitToolStripMenuItem.Name = "ExitToolStripMenuItem"
+        Me.ExitToolStripMenuItem.Size = New System.Drawing.Size(128, 22)
+        Me.ExitToolStripMenuItem.Text = "Exit"
         '
         'HelpToolStripMenuItem
         '
-        Me.HelpToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.abowtMenuItem1, Me.HlpToolStripMenuItem1, Me.OrdrToolStripMenuItem, Me.UnlockToolStripMenuItem})
+        Me.HelpToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AboutToolStripMenuItem, Me.HelpToolStripMenuItem1, Me.OrderToolStripMenuItem, Me.UnlockToolStripMenuItem})
         Me.HelpToolStripMenuItem.Name = "HelpToolStripMenuItem"
         Me.HelpToolStripMenuItem.Size = New System.Drawing.Size(44, 20)
         Me.HelpToolStripMenuItem.Text = "Help"
         '
-        'abowtMenuItem1
+        'AboutToolStripMenuItem
         '
-        Me.abowtMenuItem1.Name = "abowtMenuItem1"
-        Me.abowtMenuItem1.Size = New System.Drawing.Size(116, 22)
-        Me.abowtMenuItem1.Text = "About..."
+        Me.AboutToolStripMenuItem.Name = "AboutToolStripMenuItem"
+        Me.AboutToolStripMenuItem.Size = New System.Drawing.Size(116, 22)
+        Me.AboutToolStripMenuItem.Text = "About..."
         '
-        'HlpToolStripMenuItem1
+        'HelpToolStripMenuItem1
         '
-        Me.HlpToolStripMenuItem1.Name = "HlpToolStripMenuItem1"
-        Me.HlpToolStripMenuItem1.Size = New System.Drawing.Size(116, 22)
-        Me.HlpToolStripMenuItem1.Text = "Help"
+        Me.HelpToolStripMenuItem1.Name = "HelpToolStripMenuItem1"
+        Me.HelpToolStripMenuItem1.Size = New System.Drawing.Size(116, 22)
+        Me.HelpToolStripMenuItem1.Text = "Help"
         '
-        'OrdrToolStripMenuItem
+        'OrderToolStripMenuItem
         '
-        Me.OrdrToolStripMenuItem.Name = "OrdrToolStripMenuItem"
-        Me.OrdrToolStripMenuItem.Size = New System.Drawing.Size(116, 22)
-        Me.OrdrToolStripMenuItem.Text = "Order"
+        Me.OrderToolStripMenuItem.Name = "OrderToolStripMenuItem"
+        Me.OrderToolStripMenuItem.Size = New System.Drawing.Size(116, 22)
+        Me.OrderToolStripMenuItem.Text = "Order"
         '
         'UnlockToolStripMenuItem
         '
@@ -220,11 +220,11 @@ Partial Class Form1
     Friend WithEvents localregval As System.Windows.Forms.TextBox
     Friend WithEvents DownloadToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents DownloadToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents xitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents HlpToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents OrdrToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OrderToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents UnlockToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents abowtMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
 
 End Class

@@ -169,16 +169,16 @@ ErrorHandler:
         Err.Clear()
     End Sub
 
-    Private Sub HlpToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles HlpToolStripMenuItem1.Click
+    Private Sub HelpToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles HelpToolStripMenuItem1.Click
         Dim subhelpform As zhelp = New zhelp
         subhelpform.Show()
     End Sub
 
-    Private Sub OrdrToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OrdrToolStripMenuItem.Click
+    Private Sub OrderToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OrderToolStripMenuItem.Click
         System.Diagnostics.Process.Start("http://www.vendor.example/product.html")
     End Sub
 
-    Private Sub abowtMenuItem1_Click(sender As Object, e As EventArgs) Handles abowtMenuItem1.Click
+    Private Sub AboutToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AboutToolStripMenuItem.Click
         Dim abtfrm As AboutBox1 = New AboutBox1
         abtfrm.Show()
     End Sub
@@ -200,7 +200,7 @@ ErrorHandler:
         End If
     End Sub
 
-    Private Sub xitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles xitToolStripMenuItem.Click
+    Private Sub ExitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExitToolStripMenuItem.Click
         Dim msg As String, title As String, style As MsgBoxStyle, response As MsgBoxResult
         msg = "Are you sure you want to exit?"    ' Define message.
         style = MsgBoxStyle.YesNo

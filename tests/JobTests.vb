@@ -135,7 +135,7 @@ Public Class JobTests
     Sub ExitAnsweredNoKeepsTheWindow()
         form.Show()
         Dim texts = Answer(DialogResult.No, DialogResult.No)
-        form.xitToolStripMenuItem.PerformClick()
+        form.ExitToolStripMenuItem.PerformClick()
         form.Close()
         Assert.Equal({"Are you sure you want to exit?", "Are you sure you want to exit?"}, texts)
         Assert.True(form.Visible)
@@ -144,14 +144,14 @@ Public Class JobTests
     <Fact>
     Sub HelpOpensZhelp()
         form.Show()
-        form.HlpToolStripMenuItem1.PerformClick()
+        form.HelpToolStripMenuItem1.PerformClick()
         Assert.Equal(1, Application.OpenForms.OfType(Of zhelp).Count)
     End Sub
 
     <Fact>
     Sub AboutOpensAboutBox1()
         form.Show()
-        form.abowtMenuItem1.PerformClick()
+        form.AboutToolStripMenuItem.PerformClick()
         Assert.Equal(1, Application.OpenForms.OfType(Of AboutBox1).Count)
     End Sub
 
