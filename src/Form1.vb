@@ -50,7 +50,7 @@ Public Class Form1
             Exit Sub
         End If
 
-        If Not Strings.Left(urlTextBox.Text, 4).ToString = "http".ToString Then
+        If Not Strings.Left(urlTextBox.Text, 4) = "http" Then
             Button1.Enabled = True
             MsgBox("Url should begin with http!", MsgBoxStyle.Exclamation)
             Exit Sub
@@ -59,7 +59,7 @@ Public Class Form1
         If FolderBrowserDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             msgTextBox.Visible = True
             On Error GoTo DownloadFailed
-            Dim video As YouTubeVideo = YouTube.Default.GetVideo(urlTextBox.Text.ToString)
+            Dim video As YouTubeVideo = YouTube.Default.GetVideo(urlTextBox.Text)
             If video.IsEncrypted Then
                 MsgBox("YouTube has blocked downloading this video. Please try another video.")
                 msgTextBox.Visible = False
@@ -67,12 +67,12 @@ Public Class Form1
                 Exit Sub
             End If
             Dim savepath As String = ""
-            If Strings.Right(FolderBrowserDialog1.SelectedPath.ToString, 1) = "\" Then
-                savepath = FolderBrowserDialog1.SelectedPath.ToString
+            If Strings.Right(FolderBrowserDialog1.SelectedPath, 1) = "\" Then
+                savepath = FolderBrowserDialog1.SelectedPath
             Else
-                savepath = FolderBrowserDialog1.SelectedPath.ToString + "\"
+                savepath = FolderBrowserDialog1.SelectedPath + "\"
             End If
-            IO.File.WriteAllBytes(savepath.ToString + video.FullName.ToString, video.GetBytes())
+            IO.File.WriteAllBytes(savepath + video.FullName, video.GetBytes())
             msgTextBox.Visible = False
             Button1.Enabled = True
             MsgBox("Download of " + video.FullName + " completed!", MsgBoxStyle.Exclamation)
