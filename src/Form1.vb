@@ -11,7 +11,7 @@ Public Class Form1
 
         wndwtest()
         Try
-            stprrmissions()
+            setpermissions()
         Catch ex As Exception ' no administrator rights, installed elsewhere, or no Windows ACLs (Mono): the form loads all the same
         End Try
 
@@ -27,7 +27,7 @@ Public Class Form1
         End If
 
     End Sub
-    Sub stprrmissions()
+    Sub setpermissions()
         Dim patho As String = "C:\Program Files\Ixravo YouTube Downloader"
         If wnvrsn.Text.ToString = "64".ToString Then
             patho = "C:\Program Files (x86)\Ixravo YouTube Downloader"
